@@ -12,6 +12,7 @@ Public Class Form2
    Private Sub WebBrowser1_NewWindow(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles WebBrowser1.NewWindow
 
       Dim 链接 As Uri = Nothing
+      e.Cancel = True
       ' StatusText holds the hovered link; only absolute http or https addresses reach the default
       ' browser, others are ignored.
       If Uri.TryCreate(WebBrowser1.StatusText.ToString, UriKind.Absolute, 链接) AndAlso

@@ -11,25 +11,29 @@ Public Class Form2Tests
          End Get
       End Property
 
-      Public Sub AskNewWindow()
-         OnNewWindow(New System.ComponentModel.CancelEventArgs())
+      Public Sub AskNewWindow(ByVal asked As System.ComponentModel.CancelEventArgs)
+         OnNewWindow(asked)
       End Sub
    End Class
 
-   Private Shared Sub Follow(ByVal link As String)
+   Private Shared Sub Follow(ByVal link As String, Optional ByVal asked As System.ComponentModel.CancelEventArgs = Nothing)
       Using form As New Form2()
          Dim browser As New HoverBrowser With {.Link = link}
          form.WebBrowser1 = browser
-         browser.AskNewWindow()
+         browser.AskNewWindow(If(asked, New System.ComponentModel.CancelEventArgs()))
       End Using
    End Sub
 
    <Fact>
    Public Sub OnlyAbsoluteHttpLinksGoToTheDefaultBrowser()
-      Follow("jc.html")
+      Dim ignored As New System.ComponentModel.CancelEventArgs()
+      Follow("jc.html", ignored)
       Follow("mailto:help@tutorial.example")
       ' Debian's Mono cannot hand a URL to a browser: Process.Start throws, which shows it was reached.
-      Assert.Throws(Of System.ComponentModel.Win32Exception)(Sub() Follow("http://tutorial.example/help/a.html"))
+      Dim followed As New System.ComponentModel.CancelEventArgs()
+      Assert.Throws(Of System.ComponentModel.Win32Exception)(Sub() Follow("http://tutorial.example/help/a.html", followed))
+      ' Either way the embedded browser opens no window of its own.
+      Assert.True(ignored.Cancel AndAlso followed.Cancel)
       Assert.Throws(Of System.ComponentModel.Win32Exception)(Sub() Follow("https://tutorial.example/help/a.html"))
    End Sub
 
