@@ -15,7 +15,7 @@ Public Class Form2
       e.Cancel = True
       ' StatusText holds the hovered link; only absolute http or https addresses reach the default
       ' browser, others are ignored.
-      If Uri.TryCreate(WebBrowser1.StatusText.ToString, UriKind.Absolute, 链接) AndAlso
+      If Uri.TryCreate(WebBrowser1.StatusText, UriKind.Absolute, 链接) AndAlso
          (链接.Scheme = Uri.UriSchemeHttp OrElse 链接.Scheme = Uri.UriSchemeHttps) Then
          Process.Start(链接.AbsoluteUri)
       End If
